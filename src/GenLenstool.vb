@@ -305,9 +305,17 @@ Public Class GenLenstool
 
     Private Sub Button11_Click(sender As System.Object, e As System.EventArgs) Handles Button11.Click
         strLenstoolParams(3, 0, 1) = "*"
+        intLenstoolPotential = 1
         zlens = TextBox26.Text
-        ' Only the lens redshift, row 15, is stored from this section.
         strLenstoolParams(3, 15, 1) = TextBox26.Text
+        ' A blank box leaves the "*" preset from load in its row.
+        If TextBox16.Text <> "" Then strLenstoolParams(3, 2, 1) = TextBox16.Text
+        If TextBox17.Text <> "" Then strLenstoolParams(3, 3, 1) = TextBox17.Text
+        If TextBox18.Text <> "" Then strLenstoolParams(3, 6, 1) = TextBox18.Text
+        If TextBox19.Text <> "" Then strLenstoolParams(3, 8, 1) = TextBox19.Text
+        If TextBox20.Text <> "" Then strLenstoolParams(3, 9, 1) = TextBox20.Text
+        If TextBox21.Text <> "" Then strLenstoolParams(3, 10, 1) = TextBox21.Text
+        If TextBox22.Text <> "" Then strLenstoolParams(3, 11, 1) = TextBox22.Text
 
         GroupBox6.Enabled = False
     End Sub
@@ -326,6 +334,8 @@ Public Class GenLenstool
 
     Private Sub Button9_Click(sender As System.Object, e As System.EventArgs) Handles Button9.Click
         strLenstoolParams(2, 0, 1) = "*"
+        If TextBox5.Text <> "" Then strLenstoolParams(2, 3, 1) = TextBox5.Text
+        If TextBox6.Text <> "" Then strLenstoolParams(2, 4, 1) = TextBox6.Text
         GroupBox9.Enabled = False
     End Sub
 

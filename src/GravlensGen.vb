@@ -114,7 +114,7 @@ Public Class GravlensGen
         Params.ShowDialog()
         Params.Dispose()
 
-        strGravlensLensparams(Models, Galaxy, 0) = k
+        strGravlensLensparams(Galaxy, Models, 0) = k
 
         ' A slot labelled "blank" is stored as "0" whatever was typed, so every index 1 to 10
         ' holds a value.
@@ -122,7 +122,7 @@ Public Class GravlensGen
             If strParams(i) = "blank" Then
                 strParamvalues(i) = "0"
             End If
-            strGravlensLensparams(Models, Galaxy, i) = strParamvalues(i)
+            strGravlensLensparams(Galaxy, Models, i) = strParamvalues(i)
         Next i
 
         strParamstitle = "Optimizations 0/1  Model" & Convert.ToString(Models) & "Galaxy " & Convert.ToString(Galaxy)
@@ -133,7 +133,7 @@ Public Class GravlensGen
             If strParams(i) = "blank" Then
                 strParamvalues(i) = "0"
             End If
-            strGravlensLensopt(Models, Galaxy, i) = strParamvalues(i)
+            strGravlensLensopt(Galaxy, Models, i) = strParamvalues(i)
         Next i
 
         ' Galaxy counts within a model and wraps to 1 when the model advances. With 2 galaxies and

@@ -7,7 +7,7 @@ Module modData
     Public Filepath As String = "z:\Desktop"  ' text string containing the default directory
     Public ModelName As String = "default"  ' text string containing primary model data file
     Public Verbose As Boolean = False
-    Public TestVersion As Boolean = True
+    Public TestVersion As Boolean = False
     Public FullModelname As String  ' text string containing primary model data file
     Public Outputfile As String  ' text string containing primary output file
     Public Outputfile2 As String  ' text string containing secondary file

@@ -441,7 +441,7 @@ LABELEND:
             Do
                 strArray = Split(strGlaficobsinput(intloop), " ")
 
-                If strArray(0).Substring(0, 1) = "#" Then
+                If strArray(0) <> "" AndAlso strArray(0).Substring(0, 1) = "#" Then
                 Else
                     ' A line starting with a space splits to an empty first token, so the image
                     ' count moves from token 2 to token 1.

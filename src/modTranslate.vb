@@ -803,7 +803,7 @@ Module modTranslate
             'Set values for GravlensGals
             GravlensNGalaxies = 1
             strGravlensGals(1, 1) = strGlaficLensparams(1, 2)
-            strGravlensGals(1, 2) = strGlaficLensparams(1, 2)
+            strGravlensGals(1, 2) = strGlaficLensparams(1, 3)
             strGravlensGals(1, 3) = "0.003"
             strGravlensGals(1, 4) = "0.0"
             strGravlensGals(1, 5) = "10000"
