@@ -73,9 +73,14 @@ Friend Module Ui
                End Sub
     End Function
 
+    ''' <summary>The lines of a file, each with its runs of spaces made one and trimmed.</summary>
+    Function Lines(model As String) As List(Of String)
+        Return File.ReadAllLines(model).Select(Function(l) String.Join(" ", l.Split({" "c}, StringSplitOptions.RemoveEmptyEntries))).ToList()
+    End Function
+
     ''' <summary>The tokens of the first line of a file whose first token is key.</summary>
     Function Row(model As String, key As String) As String()
-        Return File.ReadAllLines(model).Select(Function(l) l.Split({" "c}, StringSplitOptions.RemoveEmptyEntries)).First(Function(t) t.Length > 0 AndAlso t(0) = key)
+        Return Lines(model).Select(Function(l) l.Split(" "c)).First(Function(t) t(0) = key)
     End Function
 
     ''' <summary>A fresh output folder, set as Filepath, with the model state of a new session.</summary>
