@@ -109,9 +109,11 @@ Module modTranslate
                 modData.strGlaficLensopt(1, jj) = 0
             Next jj
 
-            For jj = 1 To 3
-                modData.strGlaficPointopt(1, jj) = 0
-            Next jj
+            For i = 1 To modData.intGlaficNPoint
+                For jj = 1 To 3
+                    modData.strGlaficPointopt(i, jj) = 0
+                Next jj
+            Next i
 
             ' This uses the same obs layout as the double and quad branches. The count for each
             ' source comes from intGlaficobsfile(i), set above.
@@ -1112,8 +1114,7 @@ Module modTranslate
         For i = 1 To modData.intGlaficNPoint
             modData.intGlaficobsfile(i) = modData.intLenstoolNImages(i)
 
-            ' The redshift is taken from each source's first image. The loop further down later
-            ' replaces it with zsource.
+            ' The redshift is taken from each source's first image.
             modData.strGlaficPointparams(i, 1) = modData.strlenstoolImageparams(i, 1, 7)
         Next i
 
@@ -1131,8 +1132,7 @@ Module modTranslate
                 modData.strGlaficobsfile(i, j, 2) = modData.strlenstoolImageparams(i, j, 3)
             Next j
         Next i
-        ' All obs slots are filled before GlaficObsWrite runs. The point-source redshifts are
-        ' replaced only afterwards, at the loop further down.
+        ' All obs slots are filled before GlaficObsWrite runs.
         GlaficObsWrite()
 
 
@@ -1156,8 +1156,8 @@ Module modTranslate
         Next j
         ' Section 3 is read by key, so the order of its entries does not matter. Keys other than
         ' the five below, such as profil and z_lens, are ignored. The scan stops at "*" or after
-        ' ten entries.
-        For j = 1 To 10
+        ' twenty entries.
+        For j = 1 To 20
             If modData.strLenstoolParams(3, j, 0) = "*" Then
                 Exit For
             ElseIf modData.strLenstoolParams(3, j, 0) = "v_disp" Then
@@ -1189,13 +1189,10 @@ Module modTranslate
             modData.strGlaficLensopt(1, j) = 0
         Next j
 
-        For j = 1 To 3
-            modData.strGlaficPointopt(1, j) = 0
-        Next j
         For i = 1 To modData.intGlaficNPoint
-            ' This overwrites the per-source redshifts copied from the Lenstool images above, so
-            ' every point source ends with zsource.
-            modData.strGlaficPointparams(i, 1) = modData.zsource
+            For j = 1 To 3
+                modData.strGlaficPointopt(i, j) = 0
+            Next j
             modData.strGlaficPointparams(i, 2) = "0.00"
             modData.strGlaficPointparams(i, 3) = "0.00"
         Next i
@@ -1461,12 +1458,12 @@ SetGalaxies:
             modData.strGlaficLensopt(1, j) = 0
         Next j
 
-        For j = 1 To 3
-            modData.strGlaficPointopt(1, j) = 0
-        Next j
         ' Every point source takes zsource, because lensmodel keeps a single zsrc.
         modData.intGlaficNPoint = modData.GravlensNSources
         For i = 1 To modData.intGlaficNPoint
+            For j = 1 To 3
+                modData.strGlaficPointopt(i, j) = 0
+            Next j
             modData.intGlaficobsfile(i) = modData.GravlensImages(i)
             modData.strGlaficPointparams(i, 1) = modData.zsource
             modData.strGlaficPointparams(i, 2) = "0.00"

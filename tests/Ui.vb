@@ -98,6 +98,8 @@ Friend Module Ui
         Gravlensdatafile = False
         intGravlensNSecondary = 0
         intLenstoolPotential = 0
+        intGlaficNExtsources = 0
+        Array.Clear(strGlaficPointopt, 0, strGlaficPointopt.Length)
         Return dir
     End Function
 End Module
