@@ -62,41 +62,31 @@ Public Class GlaficFiles
     End Sub
 
     ''' <summary>
-    ''' Adds the lens model chosen in ListBox1: its values, then its 0/1 optimisation flags.
+    ''' Adds row j of a model table as model n of its kind: its keyword, its values, then its 0/1
+    ''' optimisation flags, one for each label.
     ''' </summary>
-    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
-        Dim n As Integer = intGlaficNlenses + 1
-        Dim j As Integer = ListBox1.SelectedIndex
-        strGlaficLensparams(n, 0) = Glaficlensmodels(j, 0)
-        Params.Ask("Lens " & Convert.ToString(n), Labels(Glaficlensmodels, j))
-        For i = 1 To 7
-            strGlaficLensparams(n, i) = strParamvalues(i)
+    Private Sub AddModel(kind As String, table(,) As String, j As Integer, n As Integer, values(,) As String, opt(,) As Object)
+        Dim names() As String = Labels(table, j)
+        values(n, 0) = table(j, 0)
+        Params.Ask(kind & " " & Convert.ToString(n), names)
+        For i = 1 To names.Length
+            values(n, i) = strParamvalues(i)
         Next i
-        Params.Ask("Optimizations 0/1  Lens " & Convert.ToString(n), Labels(Glaficlensmodels, j))
-        For i = 1 To 7
-            strGlaficLensopt(n, i) = strParamvalues(i)
+        Params.Ask("Optimizations 0/1  " & kind & " " & Convert.ToString(n), names)
+        For i = 1 To names.Length
+            opt(n, i) = strParamvalues(i)
         Next i
-        intGlaficNlenses = n
         intGlaficOptimizeflag = 1
     End Sub
 
-    ''' <summary>
-    ''' Adds the extended source model chosen in ListBox2: its values, then its 0/1 flags.
-    ''' </summary>
+    Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
+        AddModel("Lens", Glaficlensmodels, ListBox1.SelectedIndex, intGlaficNlenses + 1, strGlaficLensparams, strGlaficLensopt)
+        intGlaficNlenses = intGlaficNlenses + 1
+    End Sub
+
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
-        Dim n As Integer = intGlaficNExtsources + 1
-        Dim j As Integer = ListBox2.SelectedIndex
-        strGlaficExtsourceparams(n, 0) = extsourcemodels(j, 0)
-        Params.Ask("Extended Source " & Convert.ToString(n), Labels(extsourcemodels, j))
-        For i = 1 To 5
-            strGlaficExtsourceparams(n, i) = strParamvalues(i)
-        Next i
-        Params.Ask("Optimizations 0/1  Extended Source " & Convert.ToString(n), Labels(extsourcemodels, j))
-        For i = 1 To 5
-            strGlaficExtsourceopt(n, i) = strParamvalues(i)
-        Next i
-        intGlaficNExtsources = n
-        intGlaficOptimizeflag = 1
+        AddModel("Extended Source", extsourcemodels, ListBox2.SelectedIndex, intGlaficNExtsources + 1, strGlaficExtsourceparams, strGlaficExtsourceopt)
+        intGlaficNExtsources = intGlaficNExtsources + 1
     End Sub
 
     ''' <summary>
