@@ -200,8 +200,9 @@ Public Class GenLenstool
         strParams(1) = "# Sources"
         Params.ShowDialog()
         Params.Dispose()
-        ' Convert.ToUInt16 throws on an empty, negative, fractional or non-numeric entry, and
-        ' nothing here catches it, so cancelling the count prompt ends the handler.
+        ' A cancelled or blank count prompt ends the handler with nothing written, and the button
+        ' stays enabled. Convert.ToUInt16 throws on a negative, fractional or non-numeric entry.
+        If strParamvalues(1) = "" Then Exit Sub
         intLenstoolNSources = Convert.ToUInt16(strParamvalues(1))
         For i = 1 To 12
             strParams(i) = ""
@@ -215,6 +216,7 @@ Public Class GenLenstool
             ' instance.
             Params.ShowDialog()
             Params.Dispose()
+            If strParamvalues(1) = "" Then Exit Sub
             intLenstoolNImages(j) = Convert.ToUInt16(strParamvalues(1))
             For i = 1 To intLenstoolNImages(j)
                 strParamstitle = "Image #" & Convert.ToString(i)
@@ -284,9 +286,9 @@ Public Class GenLenstool
 
         omega = strLenstoolParams(9, 2, 1)
         lambda = strLenstoolParams(9, 3, 1)
-        ' H0 must be a whole number from 0 to 65535 or ToUInt16 throws. The little-h value is
-        ' H0/100, so 70 gives "0.7".
-        Dim h0value As Single = CSng(Convert.ToUInt16(TextBox8.Text) / 100)
+        ' H0 is read as a number, whole or fractional, as ParseLenstool reads it. The little-h value
+        ' is H0/100, so 70 gives "0.7".
+        Dim h0value As Single = Convert.ToSingle(TextBox8.Text) / 100
         h0 = Convert.ToString(h0value)
         GroupBox1.Enabled = False
     End Sub

@@ -190,14 +190,16 @@ Public Class LensGenMain
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
         If TestVersion Then
-            ' In a test build the output folder is fixed. Otherwise, if the folder dialog is
-            ' cancelled, Filepath keeps whatever value it already had.
+            ' In a test build the output folder is fixed. Otherwise cancelling the folder dialog
+            ' translates nothing.
             Filepath = "Z:\Desktop"
         Else
             Dim BrowseFile As New FolderBrowserDialog
             BrowseFile.Description = "Select Model Files Output Folder"
             If BrowseFile.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                 Filepath = BrowseFile.SelectedPath
+            Else
+                Exit Sub
             End If
         End If
         ''''''''''''''''''''Translations''''''''''''''''''''''''''''''
@@ -337,6 +339,10 @@ Public Class LensGenMain
                 ParsePixelens()
 
                 TransPixelenstoGravlens()
+                If TransError = True Then
+                    MessageBox.Show("Lost in Translation")
+                    Exit Sub
+                End If
                 'Write it as a Gravlens Model
                 GravlensWrite()
             End If
@@ -346,6 +352,10 @@ Public Class LensGenMain
                 ParsePixelens()
 
                 TransPixelenstoLenstool()
+                If TransError = True Then
+                    MessageBox.Show("Lost in Translation")
+                    Exit Sub
+                End If
                 'Write it as a Lenstool Model
                 LensToolWrite()
             End If

@@ -136,6 +136,10 @@ Module modParse
 
         Next intloop
 
+        ' A model with none of the image keywords has no model type, which the translations report.
+        strPixelensModeltype = ""
+        GoTo LABELEND
+
         Dim n As Integer
         Dim j As Integer
         Dim strtmp() As String
@@ -441,7 +445,8 @@ LABELEND:
             Do
                 strArray = Split(strGlaficobsinput(intloop), " ")
 
-                If strArray(0) <> "" AndAlso strArray(0).Substring(0, 1) = "#" Then
+                ' Blank lines and comment lines, indented or not, are passed over.
+                If Trim(strGlaficobsinput(intloop)) = "" OrElse Trim(strGlaficobsinput(intloop)).StartsWith("#") Then
                 Else
                     ' A line starting with a space splits to an empty first token, so the image
                     ' count moves from token 2 to token 1.
@@ -654,6 +659,7 @@ LABELEND:
         ' Starts as "*" so that the first data row opens source 1, unless that row's id itself
         ' begins with "*".
         Dim sstring As String = "*"
+        Dim strSourceid As String
 
         'read input lenstool image file
 
@@ -662,10 +668,12 @@ LABELEND:
             If strArray(0) = "" Then
             ElseIf strArray(0).Substring(0, 1) = "#" Then
             Else
-                ' A new source starts whenever the first character of the image id differs from
-                ' the previous row's. For example, ids 1.1, 1.2, 2.1 give two sources with 2 and 1
-                ' images, but 1.1 followed by 10.1 stays one source.
-                If strArray(0).Substring(0, 1) <> sstring Then
+                ' A new source starts whenever the source number, the digits that lead the image
+                ' id (or its first character when it has none), differs from the previous row's.
+                ' For example, ids 1.1, 1.2, 10.1 give two sources with 2 and 1 images.
+                strSourceid = New String(strArray(0).TakeWhile(AddressOf Char.IsDigit).ToArray())
+                If strSourceid = "" Then strSourceid = strArray(0).Substring(0, 1)
+                If strSourceid <> sstring Then
 
                     ' Stores the image count of the source just closed before the source counter
                     ' moves on; the last source is stored when the end is reached.
@@ -673,7 +681,7 @@ LABELEND:
                     intLenstoolNSources = intLenstoolNSources + 1
 
                     o = 0
-                    sstring = strArray(0).Substring(0, 1)
+                    sstring = strSourceid
 
                 End If
 

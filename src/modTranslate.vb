@@ -95,26 +95,6 @@ Module modTranslate
 
             modData.zsource = modData.strGlaficPointparams(1, 1)
 
-            modData.intGlaficNlenses = 1
-            ' Glafic lens slots: 1 is the velocity read from v_disp on the Lenstool path, 2 and 3
-            ' the position, 4 ellipticity, 5 angle, and 6 and 7 zero.
-            modData.strGlaficLensparams(1, 0) = "sie"
-            modData.strGlaficLensparams(1, 1) = "300"
-            For jj = 2 To 7
-                modData.strGlaficLensparams(1, jj) = "0.00"
-            Next jj
-
-            modData.intGlaficOptimizeflag = 1
-            For jj = 1 To 7
-                modData.strGlaficLensopt(1, jj) = 0
-            Next jj
-
-            For i = 1 To modData.intGlaficNPoint
-                For jj = 1 To 3
-                    modData.strGlaficPointopt(i, jj) = 0
-                Next jj
-            Next i
-
             ' This uses the same obs layout as the double and quad branches. The count for each
             ' source comes from intGlaficobsfile(i), set above.
             For i = 1 To modData.intGlaficNPoint
@@ -137,6 +117,27 @@ Module modTranslate
             modData.TransError = True
             Exit Sub
         End If
+
+        ' One lens, and a row of flags for it and for each point source, whatever the model type.
+        modData.intGlaficNlenses = 1
+        ' Glafic lens slots: 1 is the velocity read from v_disp on the Lenstool path, 2 and 3
+        ' the position, 4 ellipticity, 5 angle, and 6 and 7 zero.
+        modData.strGlaficLensparams(1, 0) = "sie"
+        modData.strGlaficLensparams(1, 1) = "300"
+        For jj = 2 To 7
+            modData.strGlaficLensparams(1, jj) = "0.00"
+        Next jj
+
+        modData.intGlaficOptimizeflag = 1
+        For jj = 1 To 7
+            modData.strGlaficLensopt(1, jj) = 0
+        Next jj
+
+        For i = 1 To modData.intGlaficNPoint
+            For jj = 1 To 3
+                modData.strGlaficPointopt(i, jj) = 0
+            Next jj
+        Next i
 
         ' Only a value of exactly one space selects the default. An empty string or Nothing is
         ' copied through as it is. The defaults 0.26 and 0.74 add up to 1.
@@ -492,6 +493,10 @@ Module modTranslate
                 Next j
 
             Next i
+        Else
+            MessageBox.Show("Unknown Model Type in Pixelens File")
+            modData.TransError = True
+            Exit Sub
         End If
 
         ' LenstoolcatWrite runs after every branch has filled the image slots. Keep changes to
@@ -755,7 +760,8 @@ Module modTranslate
         modData.strGravlensPrimparamvalues(4) = modData.strGlaficPrimparamvalues(3)
         modData.strGravlensPrimparams(5) = "zsrc"
         modData.strGravlensPrimparamvalues(5) = modData.zsource
-        modData.intGravlensNSecondary += 1
+        ' The count restarts at the three fixed entries 0 to 2, whatever an earlier translation left.
+        modData.intGravlensNSecondary = 1
         modData.strGravlensSecondaryparams(0) = "chimode"
         modData.strGravlensSecondaryparamvalues(0) = "0"
         modData.intGravlensNSecondary += 1
@@ -1294,9 +1300,7 @@ Module modTranslate
         Next jj
         For i = 1 To 10
             If modData.strLenstoolParams(3, i, 0) = "*" Then
-                ' On the "*" terminator this jump also skips the double-space collapse below. The
-                ' collapse runs only when none of the first ten section 3 entries is "*".
-                GoTo SetGalaxies
+                Exit For
             ElseIf modData.strLenstoolParams(3, i, 0) = "x_centre" Then
                 modData.strGravlensLensparams(1, 1, 2) = modData.strLenstoolParams(3, i, 1)
             ElseIf modData.strLenstoolParams(3, i, 0) = "y_centre" Then

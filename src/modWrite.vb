@@ -206,6 +206,7 @@ Module modWrite
         Next i
         PrintLine(Outfilenum, "quit")
         FileClose(Outfilenum)
+        MadeGravlens = True
         ' This message is always shown, whatever Verbose is set to.
         MessageBox.Show("Lensmodel Model Written. Don't forget to edit with gedit and vi before use!!")
         'At this point, also write a data file
@@ -261,10 +262,13 @@ Module modWrite
                 If intLenstoolPotential = 0 Then
                     Continue For
                 ElseIf intLenstoolPotential > 1 Then
-                    ' This overwrites the shared header array, so the new headers stay in place
-                    ' for later calls.
+                    ' This overwrites the shared header array, so a write with one potential puts
+                    ' the 01 headers back.
                     strLenstoolPrimary(3) = "potentiel 02"
                     strLenstoolPrimary(4) = "limit 02"
+                Else
+                    strLenstoolPrimary(3) = "potentiel 01"
+                    strLenstoolPrimary(4) = "limit 01"
                 End If
             End If
             If i = 4 Then

@@ -65,6 +65,15 @@ Friend Module Ui
         Return Sub(f) f.Close()
     End Function
 
+    ''' <summary>Chooses the folder in the folder dialog, as a click on its node would, and presses OK.</summary>
+    Function ChooseFolder(dir As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim dialog = DirectCast(f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), FolderBrowserDialog)
+                   dialog.SelectedPath = dir
+                   f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+               End Sub
+    End Function
+
     ''' <summary>Types the file name into the open-file dialog and presses Open.</summary>
     Function OpenFile(name As String) As Action(Of Form)
         Return Sub(f)
@@ -98,6 +107,7 @@ Friend Module Ui
         Gravlensdatafile = False
         intGravlensNSecondary = 0
         intLenstoolPotential = 0
+        intGlaficNlenses = 0
         intGlaficNExtsources = 0
         Array.Clear(strGlaficPointopt, 0, strGlaficPointopt.Length)
         Return dir
