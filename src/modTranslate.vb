@@ -1319,7 +1319,6 @@ Module modTranslate
             Loop
         Next i
 
-SetGalaxies:
         modData.Gravlensdatafile = True
         modData.GravlensNGalaxies = 1
         'Set default values for GravlensGals
