@@ -247,7 +247,6 @@ Public Class GravlensGen
         Dim j As Integer
         Dim k As Integer
         Dim l As Integer
-        Dim img As Integer
         Dim Datafileunit As Integer
 
         If Gravlensdatafiletype = "data2" Then

@@ -3,7 +3,6 @@ Imports System.IO
 Public Class LensGenMain
     Inherits System.Windows.Forms.Form
 
-    Private index As Integer
     Private J As Integer
     Private K As Integer
     Private strGravlensDatafilename As String

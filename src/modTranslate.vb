@@ -16,9 +16,7 @@ Module modTranslate
         modData.Outputfile = modData.Filepath & "\" & modData.FullModelname & ".input"
 
         Dim i As Integer
-        Dim iii As Integer
         Dim j As Integer
-        Dim ii As Integer
         Dim jj As Integer
         Dim k As Integer
 
@@ -223,9 +221,7 @@ Module modTranslate
     Public Sub TransPixelenstoGravlens()
 
         Dim i As Integer
-        Dim iii As Integer
         Dim j As Integer
-        Dim ii As Integer
         Dim jj As Integer
         Dim k As Integer
 
@@ -672,7 +668,7 @@ Module modTranslate
     ''' </summary>
     Public Sub TransGlafictoPixelens()
         'French Guiana section Re-written 26may2012
-        Dim i, j, k As Integer
+        Dim i, j As Integer
         'Start Translating
 
         'No Galaxy Information is contained in the Glafic file
@@ -722,9 +718,7 @@ Module modTranslate
     Public Sub TransGlafictoGravlens()
 
         Dim i As Integer
-        Dim iii As Integer
         Dim j As Integer
-        Dim ii As Integer
         Dim jj As Integer
         Dim k As Integer
 
@@ -1039,7 +1033,7 @@ Module modTranslate
     ''' </summary>
     Public Sub TransLenstooltoPixelens()
         'French Guiana section
-        Dim i, j, k As Integer
+        Dim i, j As Integer
         modData.Outputfile = modData.Filepath & "\" & modData.ModelName & ".pixelens"
         ' The result is always "multi", whatever the Lenstool image counts are.
         modData.strPixelensModeltype = "multi"
@@ -1224,9 +1218,6 @@ Module modTranslate
     Public Sub TransLenstooltoGravlens()
         'French Guiana section
         Dim i As Integer
-        Dim iii As Integer
-        Dim j As Integer
-        Dim ii As Integer
         Dim jj As Integer
         Dim k As Integer
 
@@ -1370,7 +1361,7 @@ Module modTranslate
 
         ' French Guiana section
 
-        Dim i, j, k As Integer
+        Dim i, j As Integer
         'Start Translating
 
         modData.Outputfile = modData.Filepath & "\" & modData.ModelName & ".pixelens"
