@@ -288,8 +288,7 @@ Public Class GenLenstool
         lambda = strLenstoolParams(9, 3, 1)
         ' H0 is read as a number, whole or fractional, as ParseLenstool reads it. The little-h value
         ' is H0/100, so 70 gives "0.7".
-        Dim h0value As Single = Convert.ToSingle(TextBox8.Text) / 100
-        h0 = Convert.ToString(h0value)
+        h0 = Convert.ToString(Convert.ToSingle(TextBox8.Text) / 100)
         GroupBox1.Enabled = False
     End Sub
 

@@ -247,10 +247,8 @@ Public Class GravlensGen
         Dim j As Integer
         Dim k As Integer
         Dim l As Integer
-        Dim Datafileunit As Integer
 
         If Gravlensdatafiletype = "data2" Then
-            Datafileunit = GravLensDatafilenum
             GoTo data2
 
         End If
@@ -341,7 +339,7 @@ Public Class GravlensGen
         GoTo finished
 
 data2:
-        PrintLine(Datafileunit, "## HydraLens Version 1.00 Gravlens Data2 File")
+        PrintLine(GravLensDatafilenum, "## HydraLens Version 1.00 Gravlens Data2 File")
 
         For i = 1 To 12
             strParams(i) = ""
@@ -355,8 +353,8 @@ data2:
         GravlensNGalaxies = Convert.ToUInt16(strParamvalues(1))
 
         ' A comment line, then the bare count on its own line.
-        PrintLine(Datafileunit, "#There are " & strParamvalues(1) & " Galaxies")
-        PrintLine(Datafileunit, strParamvalues(1))
+        PrintLine(GravLensDatafilenum, "#There are " & strParamvalues(1) & " Galaxies")
+        PrintLine(GravLensDatafilenum, strParamvalues(1))
 
         For j = 1 To GravlensNGalaxies
             strParamstitle = "Galaxy #" & Convert.ToString(j)
@@ -380,10 +378,10 @@ data2:
             ' Each galaxy takes four lines: X, Y and three position errors; then Re and its error;
             ' then PA and its error; then e and its error. Several arguments to PrintLine go on
             ' one line, each starting at the next print zone.
-            PrintLine(Datafileunit, strParamvalues(1), strParamvalues(2), strParamvalues(3), strParamvalues(4), strParamvalues(5))
-            PrintLine(Datafileunit, strParamvalues(6), strParamvalues(7))
-            PrintLine(Datafileunit, strParamvalues(8), strParamvalues(9))
-            PrintLine(Datafileunit, strParamvalues(10), strParamvalues(11))
+            PrintLine(GravLensDatafilenum, strParamvalues(1), strParamvalues(2), strParamvalues(3), strParamvalues(4), strParamvalues(5))
+            PrintLine(GravLensDatafilenum, strParamvalues(6), strParamvalues(7))
+            PrintLine(GravLensDatafilenum, strParamvalues(8), strParamvalues(9))
+            PrintLine(GravLensDatafilenum, strParamvalues(10), strParamvalues(11))
         Next j
 
         For i = 1 To 12
@@ -397,8 +395,8 @@ data2:
         Params.Dispose()
         GravlensNSources = Convert.ToUInt16(strParamvalues(1))
 
-        PrintLine(Datafileunit, "#There are " & strParamvalues(1) & " Sources")
-        PrintLine(Datafileunit, strParamvalues(1))
+        PrintLine(GravLensDatafilenum, "#There are " & strParamvalues(1) & " Sources")
+        PrintLine(GravLensDatafilenum, strParamvalues(1))
 
         For i = 1 To 12
             strParams(i) = ""
@@ -411,7 +409,7 @@ data2:
             Params.ShowDialog()
             Params.Dispose()
             GravlensImages(k) = Convert.ToUInt16(strParamvalues(1))
-            PrintLine(Datafileunit, "#There are " & strParamvalues(1) & " images")
+            PrintLine(GravLensDatafilenum, "#There are " & strParamvalues(1) & " images")
 
 
             For l = 1 To GravlensImages(k)
@@ -431,7 +429,7 @@ data2:
                     strGravlensdata2sources(k, l, j) = strParamvalues(j)
                 Next j
                 ' One line per image, with all nine values in dialog order.
-                PrintLine(Datafileunit, strParamvalues(1), strParamvalues(2), strParamvalues(3), strParamvalues(4), strParamvalues(5), strParamvalues(6), strParamvalues(7), strParamvalues(8), strParamvalues(9))
+                PrintLine(GravLensDatafilenum, strParamvalues(1), strParamvalues(2), strParamvalues(3), strParamvalues(4), strParamvalues(5), strParamvalues(6), strParamvalues(7), strParamvalues(8), strParamvalues(9))
 
             Next l
 

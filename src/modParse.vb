@@ -142,7 +142,6 @@ Module modParse
 
         Dim n As Integer
         Dim j As Integer
-        Dim strtmp() As String
 
 LABELDOUBLE:
 
@@ -167,26 +166,26 @@ LABELQUAD:
         strPixelensModeltype = "quad"
 
         intloop = intloop + 1
-        strtmp = Split(strModel(intloop), " ")
-        strPixelensX1 = strtmp(0)
-        strPixelensY1 = strtmp(1)
+        strArray = Split(strModel(intloop), " ")
+        strPixelensX1 = strArray(0)
+        strPixelensY1 = strArray(1)
         intloop = intloop + 1
-        strtmp = Split(strModel(intloop), " ")
-        strPixelensX2 = strtmp(0)
-        strPixelensY2 = strtmp(1)
-        strPixelensDt2 = strtmp(2)
+        strArray = Split(strModel(intloop), " ")
+        strPixelensX2 = strArray(0)
+        strPixelensY2 = strArray(1)
+        strPixelensDt2 = strArray(2)
 
         intloop = intloop + 1
-        strtmp = Split(strModel(intloop), " ")
-        strPixelensX3 = strtmp(0)
-        strPixelensY3 = strtmp(1)
-        strPixelensDt3 = strtmp(2)
+        strArray = Split(strModel(intloop), " ")
+        strPixelensX3 = strArray(0)
+        strPixelensY3 = strArray(1)
+        strPixelensDt3 = strArray(2)
 
         intloop = intloop + 1
-        strtmp = Split(strModel(intloop), " ")
-        strPixelensX4 = strtmp(0)
-        strPixelensY4 = strtmp(1)
-        strPixelensDt4 = strtmp(2)
+        strArray = Split(strModel(intloop), " ")
+        strPixelensX4 = strArray(0)
+        strPixelensY4 = strArray(1)
+        strPixelensDt4 = strArray(2)
 
         GoTo LABELEND
 
@@ -245,7 +244,7 @@ LABELEND:
         Dim strArray(100) As String
 
         Dim sinp As System.IO.StreamReader
-        Dim isinp As System.Int32
+        Dim isinp As Integer
         Dim flagcomments As Boolean
 
 
@@ -361,7 +360,7 @@ LABELEND:
 
                         intGlaficNPoint = 1
                         ' The first token after "point" is read as the source redshift.
-                        zsource = (strArray(1))
+                        zsource = strArray(1)
 
                     ElseIf strArray(0) = "end_startup" Then
 
@@ -382,7 +381,7 @@ LABELEND:
                     If strArray(0) = "readobs_point" Then
 
                         Glaficobsfile = True
-                        Glaficobsinputfile = strInputfilepath & ("\") & strArray(1)
+                        Glaficobsinputfile = strInputfilepath & "\" & strArray(1)
 
                         intGlaficNCommands = intGlaficNCommands + 1
                         ' Stored with two spaces between the command and the bare file name, while
@@ -624,7 +623,7 @@ LABELEND:
         Loop
 
         ' The catalogue name is resolved against the folder of the input model.
-        strLenstoolcatfile = strInputfilepath & ("\") & strLenstoolcatfile
+        strLenstoolcatfile = strInputfilepath & "\" & strLenstoolcatfile
 
         sinp = New System.IO.StreamReader(strLenstoolcatfile)
 
@@ -774,7 +773,7 @@ LABELEND:
                     If strArray(0) = "data" Then
                         Gravlensdatafile = True
                         strGravlensdatacommand = strArray(1)
-                        strGravlensdatafile = strInputfilepath & ("\") & strArray(1)
+                        strGravlensdatafile = strInputfilepath & "\" & strArray(1)
 
                         ' Lensmodel secondary entries are counted from index 0, while Glafic's
                         ' start at 1.
