@@ -6,7 +6,7 @@ Public Class GenLenstool
         Close()
     End Sub
 
-    Private Sub LenstoolGen_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub GenLenstool_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer, j As Integer
         ' This replaces the designer's client size for the form at run time.
         Me.Size = New System.Drawing.Size(1000, 750)
@@ -255,17 +255,17 @@ Public Class GenLenstool
 
     Private Sub Button10_Click(sender As System.Object, e As System.EventArgs) Handles Button10.Click
         ' If neither units option is checked, a single space is stored as the units code.
-        Dim tmpstr As String = " "
+        Dim strUnits As String = " "
 
         strLenstoolParams(1, 0, 1) = "*"
         ' The reference position is stored only when RA is filled in. Dec is copied as is, even if
         ' it is empty.
         If TextBox2.Text <> "" Then
             ' Code 1 means hh:mm:ss and code 3 means degrees.
-            If RadioButton1.Checked = True Then tmpstr = "1"
-            If RadioButton2.Checked = True Then tmpstr = "3"
+            If RadioButton1.Checked = True Then strUnits = "1"
+            If RadioButton2.Checked = True Then strUnits = "3"
 
-            strLenstoolParams(1, 1, 1) = tmpstr
+            strLenstoolParams(1, 1, 1) = strUnits
             strLenstoolParams(1, 1, 2) = TextBox2.Text
             strLenstoolParams(1, 1, 3) = TextBox3.Text
         End If

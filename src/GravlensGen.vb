@@ -91,11 +91,11 @@ Public Class GravlensGen
         Next i
 
         Dim j As Integer
-        Dim k As String
-        k = ListBox2.Text
+        Dim strLensmodel As String
+        strLensmodel = ListBox2.Text
         ' Only rows 0 to 33 are searched, and the first match wins.
         For j = 0 To 33
-            If k = Gravlenslensmodels(j, 0) Then
+            If strLensmodel = Gravlenslensmodels(j, 0) Then
                 strParams(1) = Gravlenslensmodels(j, 1)
                 strParams(2) = "x"
                 strParams(3) = "y"
@@ -114,7 +114,7 @@ Public Class GravlensGen
         Params.ShowDialog()
         Params.Dispose()
 
-        strGravlensLensparams(Galaxy, Models, 0) = k
+        strGravlensLensparams(Galaxy, Models, 0) = strLensmodel
 
         ' A slot labelled "blank" is stored as "0" whatever was typed, so every index 1 to 10
         ' holds a value.
@@ -182,10 +182,10 @@ Public Class GravlensGen
     ''' " 1 2" followed by nine spaces. Otherwise the TextBox2 text is kept as the arguments.
     ''' </summary>
     Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
-        Dim strTemp As String
+        Dim strArguments As String
         Dim i As Integer
         Dim k As Integer
-        strTemp = ""
+        strArguments = ""
 
         intGravlensNCommands = intGravlensNCommands + 1
         strGravlensCommand(intGravlensNCommands) = ListBox3.Text
@@ -201,9 +201,9 @@ Public Class GravlensGen
                 Params.ShowDialog()
                 Params.Dispose()
                 For k = 1 To 11
-                    strTemp = strTemp & " " & strParamvalues(k)
+                    strArguments = strArguments & " " & strParamvalues(k)
                 Next
-                strGravlensCommandParams(intGravlensNCommands) = strTemp
+                strGravlensCommandParams(intGravlensNCommands) = strArguments
 
             End If
         Next
@@ -234,11 +234,11 @@ Public Class GravlensGen
     ''' </summary>
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         Dim Gravlensdatafilename As String
-        Dim Gravlensdatafilenamedata As String
+        Dim Datafilename As String
 
-        Gravlensdatafilenamedata = "lensmodel" & ModelName
+        Datafilename = "lensmodel" & ModelName
 
-        Gravlensdatafilename = Filepath & "\" & Gravlensdatafilenamedata & ".dat"
+        Gravlensdatafilename = Filepath & "\" & Datafilename & ".dat"
 
         GravLensDatafilenum = FreeFile()
 

@@ -151,7 +151,7 @@ Public Class LensGenMain
 
     End Sub
 
-    Private Sub TransMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub LensGenMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Appends the version and date to the existing label text, so this must run only once per
         ' load.

@@ -245,12 +245,12 @@ LABELEND:
 
         Dim sinp As System.IO.StreamReader
         Dim isinp As Integer
-        Dim flagcomments As Boolean
+        Dim flagcommands As Boolean
 
 
         'Parse Glafic Model
 
-        flagcomments = False
+        flagcommands = False
 
         For intloop = 0 To intModellines
 
@@ -296,7 +296,7 @@ LABELEND:
             ElseIf strArray(0).Substring(0, 1) = "#" Then
             Else
 
-                If flagcomments = False Then
+                If flagcommands = False Then
 
                     For intloop2 = 0 To 12
                         If strArray(0) = strGlaficPrimparams(intloop2) Then
@@ -372,7 +372,7 @@ LABELEND:
 
                         ' From "start_command" on, lines are treated as commands instead of
                         ' settings.
-                        flagcomments = True
+                        flagcommands = True
 
                     End If
 
@@ -493,7 +493,7 @@ LABELEND:
 
         Dim intloop As Integer
         Dim intloop2 As Integer
-        Dim c_l, o, k As Integer
+        Dim c_l, intImage, k As Integer
         Dim strArray(100) As String
         Dim strName As String
         Dim sinp As System.IO.StreamReader
@@ -657,7 +657,7 @@ LABELEND:
 
         ' Starts as "*" so that the first data row opens source 1, unless that row's id itself
         ' begins with "*".
-        Dim sstring As String = "*"
+        Dim strLastSourceid As String = "*"
         Dim strSourceid As String
 
         'read input lenstool image file
@@ -672,28 +672,28 @@ LABELEND:
                 ' For example, ids 1.1, 1.2, 10.1 give two sources with 2 and 1 images.
                 strSourceid = New String(strArray(0).TakeWhile(AddressOf Char.IsDigit).ToArray())
                 If strSourceid = "" Then strSourceid = strArray(0).Substring(0, 1)
-                If strSourceid <> sstring Then
+                If strSourceid <> strLastSourceid Then
 
                     ' Stores the image count of the source just closed before the source counter
                     ' moves on; the last source is stored when the end is reached.
-                    If intLenstoolNSources > 0 Then intLenstoolNImages(intLenstoolNSources) = o
+                    If intLenstoolNSources > 0 Then intLenstoolNImages(intLenstoolNSources) = intImage
                     intLenstoolNSources = intLenstoolNSources + 1
 
-                    o = 0
-                    sstring = strSourceid
+                    intImage = 0
+                    strLastSourceid = strSourceid
 
                 End If
 
-                o = o + 1
+                intImage = intImage + 1
                 For intloop2 = 0 To 7
-                    strlenstoolImageparams(intLenstoolNSources, o, intloop2 + 1) = strArray(intloop2)
+                    strlenstoolImageparams(intLenstoolNSources, intImage, intloop2 + 1) = strArray(intloop2)
                 Next intloop2
 
             End If
             intloop = intloop + 1
 
             If intloop >= isinp Then
-                intLenstoolNImages(intLenstoolNSources) = o
+                intLenstoolNImages(intLenstoolNSources) = intImage
                 Exit Do
             End If
 
@@ -766,7 +766,7 @@ LABELEND:
                             strGravlensPrimparamvalues(intloop2) = strArray(3)
                             ' A matched line skips every later check and moves straight on to the
                             ' next line.
-                            GoTo LABEL
+                            GoTo NextLine
                         End If
                     Next intloop2
 
@@ -780,7 +780,7 @@ LABELEND:
                         strGravlensSecondaryparams(intGravlensNSecondary) = strArray(0)
                         strGravlensSecondaryparamvalues(intGravlensNSecondary) = strArray(1)
                         intGravlensNSecondary = intGravlensNSecondary + 1
-                        GoTo LABEL
+                        GoTo NextLine
                     End If
 
 
@@ -789,7 +789,7 @@ LABELEND:
                             strGravlensSecondaryparams(intGravlensNSecondary) = strArray(1)
                             strGravlensSecondaryparamvalues(intGravlensNSecondary) = strArray(3)
                             intGravlensNSecondary = intGravlensNSecondary + 1
-                            GoTo LABEL
+                            GoTo NextLine
                         End If
                     Next intloop2
 
@@ -833,7 +833,7 @@ LABELEND:
 
 
             End If
-LABEL:
+NextLine:
             intloop = intloop + 1
 
             If intloop = intModellines Then Exit Do
