@@ -601,7 +601,7 @@ LABELEND:
 
                 Else
 
-                    For intloop2 = 1 To 14
+                    For intloop2 = 1 To intLenstoolNPrimary
 
                         If strArray(0) = strLenstoolPrimary(intloop2) Then
 
